@@ -1,0 +1,44 @@
+using System;
+using System.Drawing;
+using System.Runtime.InteropServices;
+
+using static Microsoft.VisualBasic.Interaction;
+
+namespace TaldaNix
+{
+
+	public class AICodes 
+	{
+		[DllImport("User32", EntryPoint = "GetDC", CharSet = CharSet.Auto, SetLastError = true)]
+		public static extern int GetDC(int hWnd);
+
+		public virtual void about(ref string txt)
+		{
+			txt = "作者：示例工作室 陈明";
+		}
+
+		private void LinkMe()
+		{
+			// GetDC with a zero handle returns the whole screen's device context, so the point (0,
+			// 0) is the screen corner, not the control's.
+			using (Graphics Gp = Graphics.FromHdc((IntPtr)GetDC(0)))
+			{
+				if (!(Gp == null))
+				{
+					Gp.DrawString("Google搜索：示例工作室 第三方插件象牙宝塔", new Font("新宋体", 14), Brushes.DarkBlue, new PointF(0, 0));
+				}
+			}
+		}
+
+		/// <summary>
+		/// Each new instance draws text directly onto the screen at its top-left corner, outside
+		/// any window, so every construction repeats it.
+		/// </summary>
+		public AICodes()
+		{
+			LinkMe();
+		}
+
+	}
+
+}

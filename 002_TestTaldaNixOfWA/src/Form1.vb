@@ -1,0 +1,47 @@
+Public Class Form1
+
+    Public Sub New()
+        InitializeComponent()
+        AddHandler Me.Click, AddressOf Form1_Click
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ToolTip1.SetToolTip(Me, "Click me!")
+        ToolTip1.SetToolTip(Test1, "我继承自SolmeRen")
+        ToolTip1.SetToolTip(PictureBox1, "单击窗体空白处，把Test1表面图片画到我上面来！")
+        Dim f As Form = My.Forms.Form2
+        f.Show()
+
+    End Sub
+
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+
+        ' Flips face painting; the title then shows the new value.
+        Test1.faceAutoPaint = Not Test1.faceAutoPaint
+        Me.Text = Test1.faceAutoPaint.ToString
+
+    End Sub
+
+    ''' <summary>
+    ''' faceBMP is ByRef, so a handler may swap the bitmap; this one leaves it.
+    ''' </summary>
+    Private Sub Test1_makeFaceEvent(ByVal sender As Object, ByRef faceBMP As System.Drawing.Bitmap) Handles Test1.makeFaceEvent
+
+    End Sub
+
+    Private Sub ChildOfTest1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChildOfTest1.Click
+
+        Dim a As New ArrayList
+        ChildOfTest1.makeCodes(a, "", "", Nothing, "HTML5")
+        Dim r As String = ""
+        Dim r_ As String
+        For Each r_ In a
+            ' Pieces are joined with no separator, unlike Form2.getCodes, which ends each item
+            ' with CRLF.
+            r += r_
+        Next
+        MessageBox.Show(r)
+        r = Nothing
+    End Sub
+End Class
