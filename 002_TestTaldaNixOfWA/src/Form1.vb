@@ -15,6 +15,17 @@ Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' A click on the form's blank area draws Test1's face onto PictureBox1.
+    ''' </summary>
+    Private Sub Form1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Dim face As Bitmap = Nothing
+        Test1.makeFace(face)
+        PictureBox1.Image = face
+
+    End Sub
+
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
         ' Flips face painting; the title then shows the new value.

@@ -1,6 +1,11 @@
 Partial Public Class Test
 
     ''' <summary>
+    ''' The text that the face shows; childOfTest puts it into its HTML5 too.
+    ''' </summary>
+    Friend Const faceText As String = "Author：Contoso Studio"
+
+    ''' <summary>
     ''' The base gets the new face back only through this ByRef argument, so it must be assigned.
     ''' </summary>
     Private Sub Test_makeFaceEvent(ByVal sender As Object, ByRef faceBMP As Bitmap) Handles Me.makeFaceEvent
@@ -10,7 +15,7 @@ Partial Public Class Test
 
         G.Clear(BackColor)
 
-        G.DrawString("Author：Contoso Studio", Font, New SolidBrush(ForeColor), New PointF(0, 0))
+        G.DrawString(faceText, Font, New SolidBrush(ForeColor), New PointF(0, 0))
 
         G = Nothing
     End Sub
