@@ -7,6 +7,24 @@ Public Class Form2
     End Sub
 
     ''' <summary>
+    ''' Saves the HTML5 codes of the SolmeRen controls to the chosen file; their files go beside it.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim fileDir As String = IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
+        Dim codes As New ArrayList
+        For Each c As Control In Controls
+            If TypeOf c Is SolmeRen Then
+                Dim fileList As ArrayList = Nothing
+                CType(c, SolmeRen).makeCodes(codes, "", fileDir, fileList, "HTML5")
+            End If
+        Next
+        IO.File.WriteAllText(SaveFileDialog1.FileName, getCodes(codes))
+
+    End Sub
+
+    ''' <summary>
     ''' Each item, the last included, ends with CRLF; an empty list yields an empty string.
     ''' </summary>
     Public Function getCodes(ByVal txt As ArrayList) As String

@@ -7,7 +7,7 @@ Public Class imgTag
         If IsNothing(returnCodes) Then returnCodes = New ArrayList
         ' src is a bare prefix: src "img/" gives <img src="img/imgTag1.bmp" />.
         returnCodes.Add("<img src=""" + src + "imgTag1.bmp"" />")
-        If Not (fileDir.Last = "\") Then fileDir += "\"
+        If Not (fileDir.Last = IO.Path.DirectorySeparatorChar) Then fileDir += IO.Path.DirectorySeparatorChar
         Dim f As String = fileDir + "imgTag1.bmp"
         Me.PictureBox1.Image.Save(f)
         ' The ByRef list is replaced, so any entries the caller passed in are dropped.
