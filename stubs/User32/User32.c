@@ -1,0 +1,47 @@
+/*
+ * Stand-in for Windows' User32, which Mono does not have: only GetDC, the one member that
+ * TaldaNix's AICodes and AICustomControl call (DllImport "User32"), built as libUser32.so.
+ * GetDC(hWnd) hands back a device context that Mono's Graphics.FromHdc takes: a copy of a
+ * libgdiplus graphics made on the X window hWnd, or on the root window (the screen) when
+ * hWnd is 0. GetDC returns an int, so the copy lies in memory mapped below 2 GB.
+ * Build: gcc -shared -fPIC -o libUser32.so User32.c -lX11 -l:libgdiplus.so.0
+ */
+#include <X11/Xlib.h>
+#include <malloc.h>
+#include <string.h>
+#include <sys/mman.h>
+
+typedef struct {
+	unsigned int GdiplusVersion;
+	void *DebugEventCallback;
+	int SuppressBackgroundThread;
+	int SuppressExternalCodecs;
+} GdiplusStartupInput;
+
+int GdiplusStartup (unsigned long *token, const GdiplusStartupInput *input, void *output);
+int GdipCreateFromXDrawable_linux (Drawable drawable, Display *display, void **graphics);
+
+static Display *display;
+
+int GetDC (int hWnd)
+{
+	void *graphics = NULL;
+	if (!display) {
+		GdiplusStartupInput input = { 1, NULL, 0, 0 };
+		unsigned long token;
+		display = XOpenDisplay (NULL);
+		if (!display)
+			return 0;
+		/* Synchronous, so that what is drawn shows at once. */
+		XSynchronize (display, True);
+		GdiplusStartup (&token, &input, NULL);
+	}
+	if (GdipCreateFromXDrawable_linux (hWnd ? (Drawable) hWnd : DefaultRootWindow (display), display, &graphics) != 0)
+		return 0;
+	size_t size = malloc_usable_size (graphics);
+	void *low = mmap (NULL, size, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
+	if (low == MAP_FAILED)
+		return 0;
+	memcpy (low, graphics, size);
+	return (int) (long) low;
+}
