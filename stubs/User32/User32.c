@@ -19,6 +19,7 @@ typedef struct {
 } GdiplusStartupInput;
 
 int GdiplusStartup (unsigned long *token, const GdiplusStartupInput *input, void *output);
+void GdiplusShutdown (unsigned long token);
 int GdipCreateFromXDrawable_linux (Drawable drawable, Display *display, void **graphics);
 
 static Display *display;
@@ -26,17 +27,22 @@ static Display *display;
 int GetDC (int hWnd)
 {
 	void *graphics = NULL;
+	GdiplusStartupInput input = { 1, NULL, 0, 0 };
+	unsigned long token = 0;
 	if (!display) {
-		GdiplusStartupInput input = { 1, NULL, 0, 0 };
-		unsigned long token;
 		display = XOpenDisplay (NULL);
 		if (!display)
 			return 0;
 		/* Synchronous, so that what is drawn shows at once. */
 		XSynchronize (display, True);
-		GdiplusStartup (&token, &input, NULL);
 	}
-	if (GdipCreateFromXDrawable_linux (hWnd ? (Drawable) hWnd : DefaultRootWindow (display), display, &graphics) != 0)
+	/* libgdiplus sets the token only on the first start. A start made here is undone at once,
+	 * or Mono's System.Drawing, starting later, would get no token and dispose nothing. */
+	GdiplusStartup (&token, &input, NULL);
+	int status = GdipCreateFromXDrawable_linux (hWnd ? (Drawable) hWnd : DefaultRootWindow (display), display, &graphics);
+	if (token)
+		GdiplusShutdown (token);
+	if (status != 0)
 		return 0;
 	size_t size = malloc_usable_size (graphics);
 	void *low = mmap (NULL, size, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
