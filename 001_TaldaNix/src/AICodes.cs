@@ -11,6 +11,8 @@ namespace TaldaNix
 	{
 		[DllImport("User32", EntryPoint = "GetDC", CharSet = CharSet.Auto, SetLastError = true)]
 		public static extern int GetDC(int hWnd);
+		[DllImport("User32", EntryPoint = "ReleaseDC", CharSet = CharSet.Auto, SetLastError = true)]
+		private static extern int ReleaseDC(int hWnd, int hDC);
 
 		public virtual void about(ref string txt)
 		{
@@ -21,13 +23,15 @@ namespace TaldaNix
 		{
 			// GetDC with a zero handle returns the whole screen's device context, so the point (0,
 			// 0) is the screen corner, not the control's.
-			using (Graphics Gp = Graphics.FromHdc((IntPtr)GetDC(0)))
+			int hDC = GetDC(0);
+			using (Graphics Gp = Graphics.FromHdc((IntPtr)hDC))
 			{
 				if (!(Gp == null))
 				{
 					Gp.DrawString("Google搜索：示例工作室 第三方插件象牙宝塔", new Font("新宋体", 14), Brushes.DarkBlue, new PointF(0, 0));
 				}
 			}
+			ReleaseDC(0, hDC);
 		}
 
 		/// <summary>

@@ -15,6 +15,8 @@ namespace TaldaNix
 		private System.ComponentModel.IContainer components;
 		[DllImport("User32", CharSet = CharSet.Auto, SetLastError = true, ExactSpelling = true)]
 		public static extern int GetDC(int hWnd);
+		[DllImport("User32", CharSet = CharSet.Auto, SetLastError = true, ExactSpelling = true)]
+		private static extern int ReleaseDC(int hWnd, int hDC);
 		[DebuggerNonUserCode()]
 		protected override void Dispose(bool disposing)
 		{
@@ -45,7 +47,8 @@ namespace TaldaNix
 
 		private void LinkMe()
 		{
-			using (Graphics Gp = Graphics.FromHdc((IntPtr)GetDC(0)))
+			int hDC = GetDC(0);
+			using (Graphics Gp = Graphics.FromHdc((IntPtr)hDC))
 			{
 				if (!(Gp == null))
 				{
@@ -53,6 +56,7 @@ namespace TaldaNix
 					Gp.DrawString("Google搜索：示例工作室 第三方插件象牙宝塔", new Font("新宋体", 14), Brushes.DarkBlue, new PointF(0, 0));
 				}
 			}
+			ReleaseDC(0, hDC);
 		}
 
 		public AICustomControl()
