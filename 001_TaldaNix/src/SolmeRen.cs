@@ -99,13 +99,14 @@ namespace TaldaNix
 			{
 				return;
 			}
-			var myGraphics = Graphics.FromHwnd(ParentForm.Handle);
-			if (!(myGraphics is null))
+			using (var myGraphics = Graphics.FromHwnd(ParentForm.Handle))
+			using (var myFont = new Font("新宋体", 12))
 			{
-				myGraphics.DrawString("Google搜索：示例工作室 陈明", new Font("新宋体", 12), Brushes.DarkBlue, new PointF(0, 0));
+				if (!(myGraphics is null))
+				{
+					myGraphics.DrawString("Google搜索：示例工作室 陈明", myFont, Brushes.DarkBlue, new PointF(0, 0));
+				}
 			}
-
-			myGraphics = null;
 		}
 		public virtual void paintFace(ref Graphics canvas)
 		{
@@ -124,6 +125,7 @@ namespace TaldaNix
 				// The bitmap is stretched to the client area, for example 198 × 212 at the default
 				// size, whatever its own size.
 				canvas.DrawImage(makeBMP, ClientRectangle);
+				makeBMP.Dispose();
 			}
 		}
 

@@ -83,7 +83,7 @@ namespace TaldaNix.Tests
 		}
 
 		[Fact]
-		public void PaintFaceStretchesTheMadeFaceOverTheClientAreaAndDrawsNothingWithoutOne()
+		public void PaintFaceStretchesTheMadeFaceOverTheClientAreaFreesItAndDrawsNothingWithoutOne()
 		{
 			var control = new SolmeRen();
 			using (var target = new Bitmap(control.Width, control.Height))
@@ -93,14 +93,17 @@ namespace TaldaNix.Tests
 				control.paintFace(ref canvas);
 				Assert.Equal(Color.White.ToArgb(), target.GetPixel(control.Width / 2, control.Height / 2).ToArgb());
 
+				Bitmap made = null;
 				control.makeFaceEvent += (object sender, ref Bitmap faceBMP) =>
 				{
-					faceBMP = new Bitmap(10, 10);
+					faceBMP = made = new Bitmap(10, 10);
 					using (Graphics g = Graphics.FromImage(faceBMP))
 						g.Clear(Color.Red);
 				};
 				control.paintFace(ref canvas);
 				canvas.Dispose();
+				// Each paint makes a new face; paintFace frees it once drawn.
+				Assert.Throws<System.ArgumentException>(() => made.Width);
 
 				// A 10 x 10 face reaches from a tenth to nine tenths of the client area only when stretched.
 				foreach (var p in new[] { new Point(control.Width / 10, control.Height / 10), new Point(control.Width * 9 / 10, control.Height * 9 / 10) })
