@@ -15,9 +15,11 @@ Partial Public Class Test
 
         G.Clear(BackColor)
 
-        G.DrawString(faceText, Font, New SolidBrush(ForeColor), New PointF(0, 0))
+        Using faceBrush As New SolidBrush(ForeColor)
+            G.DrawString(faceText, Font, faceBrush, New PointF(0, 0))
+        End Using
 
-        G = Nothing
+        G.Dispose()
     End Sub
 
 End Class
