@@ -2,8 +2,6 @@ using System;
 using System.Drawing;
 using System.Runtime.InteropServices;
 
-using static Microsoft.VisualBasic.Interaction;
-
 namespace TaldaNix
 {
 

@@ -5,9 +5,6 @@ using System.Drawing;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 
-using static Microsoft.VisualBasic.Information;
-using static Microsoft.VisualBasic.Interaction;
-
 namespace TaldaNix
 {
 	public class AICustomControl : System.Windows.Forms.Control

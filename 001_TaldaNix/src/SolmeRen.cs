@@ -6,9 +6,7 @@ using System.Diagnostics;
 using System.Drawing;
 using System.Windows.Forms;
 
-using static Microsoft.VisualBasic.Constants;
 using static Microsoft.VisualBasic.Information;
-using static Microsoft.VisualBasic.Interaction;
 
 namespace TaldaNix
 {
