@@ -47,7 +47,7 @@ namespace TaldaNix
 			int hDC = GetDC(0);
 			using (Graphics Gp = Graphics.FromHdc((IntPtr)hDC))
 			{
-				if (!(Gp == null))
+				if (Gp != null)
 				{
 
 					Gp.DrawString("Google搜索：示例工作室 第三方插件象牙宝塔", new Font("新宋体", 14), Brushes.DarkBlue, new PointF(0, 0));

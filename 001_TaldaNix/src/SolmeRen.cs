@@ -41,14 +41,13 @@ namespace TaldaNix
 			}
 			set
 			{
-				if (!value.Equals(faceAutoPaintValue))
+				if (value != faceAutoPaintValue)
 				{
-					bool newFaceAutoPaint = value;
 					// Handlers run before the field is assigned, so reading faceAutoPaint inside a
 					// handler still returns the old value.
 					if (faceAutoPaintChangingEvent is object)
-						faceAutoPaintChangingEvent(this, newFaceAutoPaint);
-					faceAutoPaintValue = newFaceAutoPaint;
+						faceAutoPaintChangingEvent(this, value);
+					faceAutoPaintValue = value;
 					// Only switching auto-paint on forces a repaint. Switching it off leaves the
 					// last face on screen until something else repaints.
 					if (faceAutoPaintValue)
@@ -100,7 +99,7 @@ namespace TaldaNix
 			using (var myGraphics = Graphics.FromHwnd(ParentForm.Handle))
 			using (var myFont = new Font("新宋体", 12))
 			{
-				if (!(myGraphics is null))
+				if (myGraphics is object)
 				{
 					myGraphics.DrawString("Google搜索：示例工作室 陈明", myFont, Brushes.DarkBlue, new PointF(0, 0));
 				}
@@ -129,7 +128,7 @@ namespace TaldaNix
 
 		private void SolmeRen_Paint(object sender, PaintEventArgs e)
 		{
-			if (faceAutoPaintValue.Equals(true))
+			if (faceAutoPaintValue)
 			{
 				Graphics canvas = e.Graphics;
 				paintFace(ref canvas);
