@@ -10,8 +10,7 @@ Public Class Form1
         ToolTip1.SetToolTip(Me, "Click me!")
         ToolTip1.SetToolTip(Test1, "我继承自SolmeRen")
         ToolTip1.SetToolTip(PictureBox1, "单击窗体空白处，把Test1表面图片画到我上面来！")
-        Dim f As Form = My.Forms.Form2
-        f.Show()
+        My.Forms.Form2.Show()
 
     End Sub
 
@@ -53,6 +52,5 @@ Public Class Form1
             r += r_
         Next
         MessageBox.Show(r)
-        r = Nothing
     End Sub
 End Class

@@ -10,8 +10,7 @@ Partial Public Class Test
     ''' </summary>
     Private Sub Test_makeFaceEvent(ByVal sender As Object, ByRef faceBMP As Bitmap) Handles Me.makeFaceEvent
         faceBMP = New Bitmap(Width, Height)
-        Dim G As Graphics = Nothing
-        G = Graphics.FromImage(faceBMP)
+        Dim G As Graphics = Graphics.FromImage(faceBMP)
 
         G.Clear(BackColor)
 
