@@ -42,14 +42,14 @@ Public Class Form1
 
     Private Sub ChildOfTest1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChildOfTest1.Click
 
-        Dim a As New ArrayList
-        ChildOfTest1.makeCodes(a, "", "", Nothing, "HTML5")
+        Dim codes As New ArrayList
+        ChildOfTest1.makeCodes(codes, "", "", Nothing, "HTML5")
         Dim r As String = ""
-        Dim r_ As String
-        For Each r_ In a
+        Dim code As String
+        For Each code In codes
             ' Pieces are joined with no separator, unlike Form2.getCodes, which ends each item
             ' with CRLF.
-            r += r_
+            r += code
         Next
         MessageBox.Show(r)
     End Sub

@@ -27,11 +27,11 @@ Public Class Form2
     ''' <summary>
     ''' Each item, the last included, ends with CRLF; an empty list yields an empty string.
     ''' </summary>
-    Public Function getCodes(ByVal txt As ArrayList) As String
+    Public Function getCodes(ByVal codes As ArrayList) As String
         Dim r As String = ""
-        Dim r_ As String
-        For Each r_ In txt
-            r += r_ + vbCrLf
+        Dim code As String
+        For Each code In codes
+            r += code + vbCrLf
         Next
         Return r
     End Function
